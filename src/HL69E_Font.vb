@@ -1,6 +1,6 @@
 Partial Module HL69E_Font
     ''' <summary>
-    ''' Tables stay Nothing until other code fills them.
+    ''' Filled by the module constructor in HL69E_FontTables.vb when the module is first used.
     ''' </summary>
     Public LucidaConsole_1608()() As UShort
     Public LetterGothis_1608()() As UShort

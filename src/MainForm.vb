@@ -713,7 +713,7 @@ Continue2:
         Dim a As String
         Try
             Dim weizhi As UInt16
-            weizhi = InStrRev(p, "\")    '计算出\的位置
+            weizhi = InStrRev(p, Path.DirectorySeparatorChar)    '计算出目录分隔符的位置
             a = VB.Right(p, Len(p) - weizhi)
             weizhi = InStr(a, ".")        '计算.的位置
             ' Without a "." InStr returns 0 and Left gets -1, which throws. The Catch then falls

@@ -1,0 +1,9 @@
+Partial Class FormMsg
+
+    Inherits System.Windows.Forms.Form
+
+    Private Sub FormMsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label1.Text = My.Application.Info.Title & " " & My.Application.Info.Version.ToString
+    End Sub
+
+End Class
