@@ -8,7 +8,7 @@ Public Class ScreenTests
         Return f
     End Function
 
-    Private Shared Function Size(ByVal f As WelneBex.MainForm) As Size
+    Private Shared Function ArraySize(ByVal f As WelneBex.MainForm) As Size
         Dim v = Values(f)
         Return New Size(v(1), v(0))
     End Function
@@ -17,7 +17,7 @@ Public Class ScreenTests
     Public Sub ScreenTextGivesTheSizeOfItsInk()
         Using f = ShowText()
             f.Button4.PerformClick()
-            Dim s = Size(f)
+            Dim s = ArraySize(f)
             Assert.InRange(s.Width, 10, 319)
             Assert.InRange(s.Height, 10, 239)
             Assert.Equal(s.Width & "X" & s.Height, f.LabelMsg.Text)
@@ -29,13 +29,13 @@ Public Class ScreenTests
     Public Sub NudgeCapturesAgainOnlyOnceLoadHasRun()
         Using f = ShowText()
             f.Button4.PerformClick()
-            Dim s = Size(f)
+            Dim s = ArraySize(f)
             f.NumericUpDownUD.Value = -32
             RaiseClick(f.NumericUpDownUD)
-            Assert.Equal(New Size(s.Width, s.Height + 5), Size(f))
+            Assert.Equal(New Size(s.Width, s.Height + 5), ArraySize(f))
             f.NumericUpDownLR.Value = -5
             RaiseClick(f.NumericUpDownLR)
-            Assert.Equal(New Size(s.Width + 5, s.Height + 5), Size(f))
+            Assert.Equal(New Size(s.Width + 5, s.Height + 5), ArraySize(f))
         End Using
         Using unloaded As New WelneBex.MainForm()
             RaiseClick(unloaded.NumericUpDownUD)
@@ -48,14 +48,14 @@ Public Class ScreenTests
     Public Sub WidthAndHighAddToTheTrimmedSizeOnce()
         Using f = ShowText()
             f.Button4.PerformClick()
-            Dim s = Size(f)
+            Dim s = ArraySize(f)
             f.NumericUpDownWidth.Value = 3
             RaiseClick(f.NumericUpDownWidth)
             RaiseClick(f.NumericUpDownWidth)
-            Assert.Equal(New Size(s.Width + 3, s.Height), Size(f))
+            Assert.Equal(New Size(s.Width + 3, s.Height), ArraySize(f))
             f.NumericUpDownHigh.Value = -2
             RaiseClick(f.NumericUpDownHigh)
-            Assert.Equal(New Size(s.Width + 3, s.Height - 2), Size(f))
+            Assert.Equal(New Size(s.Width + 3, s.Height - 2), ArraySize(f))
         End Using
     End Sub
 
