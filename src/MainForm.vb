@@ -52,8 +52,8 @@ Partial Class MainForm
 
         Dim ForeBrush As Brush = System.Drawing.Brushes.Black  '颜色 前景
         Dim BackBrush As Brush = System.Drawing.Brushes.Yellow '背景
-        Dim x As UInt16
-        Dim y As UInt16
+        Dim x As Integer
+        Dim y As Integer
         Dim BiLi As UInt16
         Dim i As UInt16
         Dim rect As RectangleF
@@ -550,14 +550,17 @@ Continue2:
         BMPwidth = img.Width
         BMPheight = img.Height
         ' The size is checked before any pixel is read, because arry has only HH rows and WW
-        ' columns. The image is disposed on both reject paths.
+        ' columns. The image is disposed on both reject paths, and the size is set to 0, so a later
+        ' zoom or save finds nothing to draw.
         If BMPheight > HH Then
             MsgBox("图像不能高于240")
             img.Dispose()
+            BMPwidth = 0 : BMPheight = 0
             Exit Sub
         ElseIf BMPwidth > WW Then
             MsgBox("图像不能宽于320")
             img.Dispose()
+            BMPwidth = 0 : BMPheight = 0
             Exit Sub
         End If
 
@@ -739,14 +742,16 @@ Continue2:
         Dim y0 As UInt16 = 0
         Dim n As UInt16
         ' The built-in tables start at code &H1B, so only codes 27 to 127 (offset 0 to 100) are
-        ' drawn. Any other code returns 0 as the next column.
+        ' drawn. Any other code, and a glyph that would run past column WW, is skipped and col
+        ' returned unchanged.
         offset = Asc(s) - &H1B
         If offset < 0 Or offset > 100 Then
-            Return 0
+            Return col
         End If
 
         j = 24
         i = 12
+        If col + i > WW Then Return col
         char_byte_len = j * i \ 8
         ' Glyph bytes are read column by column within bands 8 pixels high, with bit 0 at the top
         ' of each band. After i bytes, x0 wraps and the band moves down 8 lines. For 12x24, byte
@@ -824,11 +829,12 @@ Continue2:
         Dim n As UInt16
         offset = Asc(s) - &H1B
         If offset < 0 Or offset > 100 Then
-            Return 0
+            Return col
         End If
 
         j = 16
         i = 8
+        If col + i > WW Then Return col
         char_byte_len = j * i \ 8
         ' Same band layout as the 12x24 glyphs. For 8x16 there are 16 bytes: bytes 0 to 7 fill
         ' rows 0 to 7 and bytes 8 to 15 fill rows 8 to 15, one column each.
@@ -1185,7 +1191,7 @@ Continue2:
         Dim col As UInt16
         Dim i As UInt16
         Dim Text As Integer
-        Dim ZK_FileStream As FileStream
+        Dim ZK_FileStream As FileStream = Nothing
 
         Try
             ZK_FileStream = New FileStream(Filename, FileMode.Open)
@@ -1207,6 +1213,7 @@ Continue2:
             G_TXT()
 
         Catch ex As Exception
+            If ZK_FileStream IsNot Nothing Then ZK_FileStream.Close()
             MsgBox("字库文件打开错误:" & ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -1216,7 +1223,7 @@ Continue2:
         Dim col As UInt16
         Dim i As UInt16
         Dim Text As Integer
-        Dim ZK_FileStream As FileStream
+        Dim ZK_FileStream As FileStream = Nothing
 
         Try
             ZK_FileStream = New FileStream(Filename, FileMode.Open)
@@ -1234,6 +1241,7 @@ Continue2:
             G_TXT()
 
         Catch ex As Exception
+            If ZK_FileStream IsNot Nothing Then ZK_FileStream.Close()
             MsgBox("字库文件打开错误:" & ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -1243,7 +1251,7 @@ Continue2:
         Dim col As UInt16
         Dim i As UInt16
         Dim Text As Integer
-        Dim ZK_FileStream As FileStream
+        Dim ZK_FileStream As FileStream = Nothing
 
         Try
             ZK_FileStream = New FileStream(Filename, FileMode.Open)
@@ -1261,6 +1269,7 @@ Continue2:
             G_TXT()
 
         Catch ex As Exception
+            If ZK_FileStream IsNot Nothing Then ZK_FileStream.Close()
             MsgBox("字库文件打开错误:" & ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -1389,7 +1398,7 @@ Continue2:
         Dim Text As Integer
         Dim QM As UInt32
         Dim WM As UInt32
-        Dim ZK_FileStream As FileStream
+        Dim ZK_FileStream As FileStream = Nothing
 
         Try
             ZK_FileStream = New FileStream(Filename, FileMode.Open)
@@ -1414,6 +1423,7 @@ Continue2:
             G_TXT()
 
         Catch ex As Exception
+            If ZK_FileStream IsNot Nothing Then ZK_FileStream.Close()
             MsgBox("字库文件打开错误:" & ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -1491,8 +1501,8 @@ Continue2:
         Dim ByteGray As Integer   '每个点的灰度
         Dim x As UInt16
         Dim y As UInt16
-        Dim x1 As UInt16
-        Dim y1 As UInt16
+        Dim x1 As Integer
+        Dim y1 As Integer
 
         ' Converts the text box position to screen coordinates. The form, group box and text box
         ' offsets are added together, and the up/down values shift the 320x240 capture window.
@@ -1501,11 +1511,15 @@ Continue2:
         ' This captures the whole primary screen, so whatever lies on top of the text box at that
         ' moment is captured too.
         Dim bmp As Bitmap = New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
-        Graphics.FromImage(bmp).CopyFromScreen(Point.Empty, Point.Empty, Screen.PrimaryScreen.Bounds.Size)
+        Using gScreen As Graphics = Graphics.FromImage(bmp)
+            gScreen.CopyFromScreen(Point.Empty, Point.Empty, Screen.PrimaryScreen.Bounds.Size)
+        End Using
         DataSource = Me.LabHzkName.Text & "生成"
         For x = 0 To 319
             For y = 0 To 239
-                orgColor = bmp.GetPixel(x1 + x, y1 + y)
+                ' Any part of the window that lies off the screen counts as clear.
+                orgColor = Color.White
+                If New Rectangle(Point.Empty, bmp.Size).Contains(x1 + x, y1 + y) Then orgColor = bmp.GetPixel(x1 + x, y1 + y)
                 ByteGray = CInt(orgColor.R * 0.3 + orgColor.G * 0.59 + orgColor.B * 0.11)
                 ' The threshold here is 200, not the 128 used for files, so anti-aliased grey
                 ' edges of screen text also count as set pixels.
@@ -1516,9 +1530,11 @@ Continue2:
                 End If
             Next
         Next
+        bmp.Dispose()
         FindXY()
-        BMPwidth += NumericUpDownWidth.Value
-        BMPheight += NumericUpDownHigh.Value
+        BMPwidth = Math.Min(Math.Max(BMPwidth + NumericUpDownWidth.Value, 0), WW)
+        BMPheight = Math.Min(Math.Max(BMPheight + NumericUpDownHigh.Value, 0), HH)
+        If BMPwidth = 0 Or BMPheight = 0 Then Exit Sub
         display()
         LabFileName.Text = TextBox2.Text
         G_TXT()
@@ -1556,10 +1572,12 @@ Continue2:
     Private Sub NumericUpDownWidth_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownWidth.Click
         If me_load = False Then Exit Sub
         ' FindXY runs first every time, so the width and height adjustments apply to the trimmed
-        ' size rather than adding up over repeated clicks.
+        ' size rather than adding up over repeated clicks. The result stays within arry, and a
+        ' size of 0 gives nothing, as text with nothing to draw does.
         FindXY()
-        BMPwidth += NumericUpDownWidth.Value
-        BMPheight += NumericUpDownHigh.Value
+        BMPwidth = Math.Min(Math.Max(BMPwidth + NumericUpDownWidth.Value, 0), WW)
+        BMPheight = Math.Min(Math.Max(BMPheight + NumericUpDownHigh.Value, 0), HH)
+        If BMPwidth = 0 Or BMPheight = 0 Then Exit Sub
         display()
         LabFileName.Text = TextBox2.Text
         G_TXT()
@@ -1568,8 +1586,9 @@ Continue2:
     Private Sub NumericUpDownHigh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownHigh.Click
         If me_load = False Then Exit Sub
         FindXY()
-        BMPwidth += NumericUpDownWidth.Value
-        BMPheight += NumericUpDownHigh.Value
+        BMPwidth = Math.Min(Math.Max(BMPwidth + NumericUpDownWidth.Value, 0), WW)
+        BMPheight = Math.Min(Math.Max(BMPheight + NumericUpDownHigh.Value, 0), HH)
+        If BMPwidth = 0 Or BMPheight = 0 Then Exit Sub
         display()
         LabFileName.Text = TextBox2.Text
         G_TXT()
@@ -1600,7 +1619,7 @@ Continue2:
                 End If
             Next
         Next
-        bmp.Save(a)
+        bmp.Save(a, Imaging.ImageFormat.Bmp)
         bmp.Dispose()
     End Sub
 

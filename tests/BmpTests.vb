@@ -32,6 +32,9 @@ Public Class BmpTests
                 Assert.IsNotType(Of WelneBex.MainForm)(message)
                 Assert.Equal("before", f.TextBox1.Text)
             Next
+            RaiseClick(f.NumericUpDown1)
+            Assert.Equal("0X0", f.LabelMsg.Text)
+            Answer(AddressOf f.Button2.PerformClick)
             Answer(AddressOf f.CmdOpenFile.PerformClick, AddressOf PressCancel)
             Assert.Equal("before", f.TextBox1.Text)
         End Using

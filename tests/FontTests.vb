@@ -43,6 +43,18 @@ Public Class FontTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData(0, 41, 320)>
+    <InlineData(5, 27, 312)>
+    Public Sub TextPastTheArrayWidthKeepsTheGlyphsThatFit(ByVal font As Integer, ByVal length As Integer, ByVal width As Integer)
+        Using f = ShowMainForm()
+            f.TextBox2.Text = New String("A"c, length)
+            f.ComboBoxFont.SelectedIndex = font
+            f.Button1.PerformClick()
+            Assert.Equal(width & "X" & {16, 24}(font \ 5), f.LabelMsg.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TextWithNothingToDrawGivesNothing()
         Using f = ShowMainForm()

@@ -60,6 +60,44 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
+    Public Sub WidthAndHighStayWithinNothingAndTheWholeArray()
+        Using f = ShowMainForm()
+            f.TextBox2.Text = vbTab
+            f.Button1.PerformClick()
+            f.NumericUpDownWidth.Value = -3
+            RaiseClick(f.NumericUpDownWidth)
+            Assert.Equal("", f.TextBox1.Text)
+            OpenBmp(f, WriteBmp("corner.bmp", 320, 240, {New Point(319, 239)}))
+            f.NumericUpDownWidth.Value = 8
+            f.NumericUpDownHigh.Value = 8
+            RaiseClick(f.NumericUpDownHigh)
+            Assert.Equal("320X240", f.LabelMsg.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CaptureOffTheScreenEdgesCountsAsClear()
+        Dim bounds = Screen.PrimaryScreen.Bounds
+        Using f = ShowText()
+            Dim window = New Size(f.GroupBox2.Left + f.TextBox2.Left + 4, f.GroupBox2.Top + f.TextBox2.Top)
+            f.Location = New Point(bounds.Right - 38, bounds.Bottom - 100) - window
+            Application.DoEvents()
+            f.Button4.PerformClick()
+            Dim s = ArraySize(f)
+            Assert.InRange(s.Width, 10, 38)
+            Assert.InRange(s.Height, 10, 100)
+            f.NumericUpDownLR.Value = -50
+            f.NumericUpDownUD.Value = -50
+            f.Location = New Point(22, 10) - window
+            Application.DoEvents()
+            RaiseClick(f.NumericUpDownUD)
+            s = ArraySize(f)
+            Assert.InRange(s.Width, 60, 319)
+            Assert.Equal(s.Width & "X" & s.Height, f.LabelMsg.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ZoomDrawsThePreviewAgainAtTheNewPitch()
         Using f = ShowMainForm()
             OpenBmp(f, WriteBmp("zoom.bmp", 6, 4, {New Point(2, 1), New Point(5, 3)}))
