@@ -1514,12 +1514,13 @@ Continue2:
         Using gScreen As Graphics = Graphics.FromImage(bmp)
             gScreen.CopyFromScreen(Point.Empty, Point.Empty, Screen.PrimaryScreen.Bounds.Size)
         End Using
+        Dim screenArea As Rectangle = New Rectangle(Point.Empty, bmp.Size)
         DataSource = Me.LabHzkName.Text & "生成"
         For x = 0 To 319
             For y = 0 To 239
                 ' Any part of the window that lies off the screen counts as clear.
                 orgColor = Color.White
-                If New Rectangle(Point.Empty, bmp.Size).Contains(x1 + x, y1 + y) Then orgColor = bmp.GetPixel(x1 + x, y1 + y)
+                If screenArea.Contains(x1 + x, y1 + y) Then orgColor = bmp.GetPixel(x1 + x, y1 + y)
                 ByteGray = CInt(orgColor.R * 0.3 + orgColor.G * 0.59 + orgColor.B * 0.11)
                 ' The threshold here is 200, not the 128 used for files, so anti-aliased grey
                 ' edges of screen text also count as set pixels.
