@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports System.IO.FileStream
-Imports System.IO.FileSystem
 Imports System.IO.SeekOrigin
 Imports System.IO.IOException
 Imports System.IO.File
@@ -92,7 +91,7 @@ Partial Class MainForm
     ''' Shrinks BMPwidth and BMPheight to the rightmost and lowest set pixel, always measured from
     ''' the top-left corner. Empty rows and columns on the left or at the top are kept.
     ''' </summary>
-    Private Function FindXY() As UInt16
+    Private Sub FindXY()
         Dim x As Short
         Dim y As Short
         For x = 319 To 0 Step -1
@@ -112,7 +111,7 @@ Continue1:
 Continue2:
         BMPheight = y + 1
 
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Packs the 0/1 pixels of arry into bytes in arryByte. Modes 0 and 1 stack 8 vertical pixels
