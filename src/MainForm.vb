@@ -1495,7 +1495,7 @@ Continue2:
         display()
     End Sub
 
-    Private Sub Button2_Click()
+    Private Sub CaptureScreenText()
         Dim orgColor As Color '每个点的颜色
         Dim ByteGray As Integer   '每个点的灰度
         Dim x As UInt16
@@ -1557,16 +1557,16 @@ Continue2:
         ' The up/down controls can raise events before MainForm_Load has created g, and display
         ' needs g.
         If me_load = False Then Exit Sub
-        Button2_Click()
+        CaptureScreenText()
     End Sub
 
     Private Sub NumericUpDownLR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownLR.Click
         If me_load = False Then Exit Sub
-        Button2_Click()
+        CaptureScreenText()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Button2_Click()
+        CaptureScreenText()
     End Sub
 
     Private Sub NumericUpDownWidth_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownWidth.Click
