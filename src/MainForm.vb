@@ -640,13 +640,12 @@ Continue2:
 
     Private Sub G_TXT()
         Dim Number As Integer
-        Dim BinOne As String
-        Dim Minus2 As String
-        Dim filename As String = ""
-        Minus2 = vbCrLf
-        BinOne = "X"
+        Dim ArrayName As String
+        Dim LineEnd As String
+        Dim ArrayText As String = ""
+        LineEnd = vbCrLf
         If Check_VBString.Checked = True Then
-            Minus2 = " _" & vbCrLf
+            LineEnd = " _" & vbCrLf
         End If
         ' This must run before ByteArryToTxtArry, because it sets ByteArryRows and ByteArryCols,
         ' which the reordering and memLength depend on.
@@ -654,28 +653,28 @@ Continue2:
         ByteArryToTxtArry(ComboBox2.SelectedIndex)
 
         ' The header lines begin with "//", which is not a comment in VB. For VB output each line
-        ' is prefixed with a quote, and Minus2 adds " _" so that the array literal can span
+        ' is prefixed with a quote, and LineEnd adds " _" so that the array literal can span
         ' several lines.
-        If Check_VBString.Checked = True Then filename = "'"
-        filename = filename _
+        If Check_VBString.Checked = True Then ArrayText = "'"
+        ArrayText = ArrayText _
              & "//----------------------------------------------------------------------------" & vbCrLf
-        If Check_VBString.Checked = True Then filename = filename & "'"
-        filename = filename & "// " & DataSource & "   = " & LabFileName.Text & vbCrLf
-        If Check_VBString.Checked = True Then filename = filename & "'"
-        filename = filename & "// 高X宽(点)  =" & Str(BMPheight) & "X" & Trim(Str(BMPwidth)) & vbCrLf
-        If Check_VBString.Checked = True Then filename = filename & "'"
-        filename = filename _
+        If Check_VBString.Checked = True Then ArrayText = ArrayText & "'"
+        ArrayText = ArrayText & "// " & DataSource & "   = " & LabFileName.Text & vbCrLf
+        If Check_VBString.Checked = True Then ArrayText = ArrayText & "'"
+        ArrayText = ArrayText & "// 高X宽(点)  =" & Str(BMPheight) & "X" & Trim(Str(BMPwidth)) & vbCrLf
+        If Check_VBString.Checked = True Then ArrayText = ArrayText & "'"
+        ArrayText = ArrayText _
             & "// " & DateTime.Now.ToString & vbCrLf
-        If Check_VBString.Checked = True Then filename = filename & "'"
-        filename = filename _
+        If Check_VBString.Checked = True Then ArrayText = ArrayText & "'"
+        ArrayText = ArrayText _
             & "//----------------------------------------------------------------------------" & vbCrLf
 
 
-        BinOne = FindOutFileName(LabFileName.Text)
+        ArrayName = FindOutFileName(LabFileName.Text)
         If Check_VBString.Checked = True Then
-            filename = filename & "Public " & BinOne & "() As UShort = { " & Minus2
+            ArrayText = ArrayText & "Public " & ArrayName & "() As UShort = { " & LineEnd
         Else
-            filename = filename & "unsigned char const " & BinOne & "[] = { " & Minus2
+            ArrayText = ArrayText & "unsigned char const " & ArrayName & "[] = { " & LineEnd
         End If
 
         ' Sizes below 256 go out as two values, height then width. Otherwise a leading 0 marks the
@@ -683,28 +682,28 @@ Continue2:
         ' written as 44, 1.
         If BMPwidth < 256 And BMPheight < 256 Then
             '对于小于256*256的位图，就输出高度和宽度
-            filename = filename & VbTab & VB.Right("  " & Str(BMPheight), 3) & "," & VB.Right("  " & Str(BMPwidth), 3) & "," & Minus2 & VbTab
+            ArrayText = ArrayText & VbTab & VB.Right("  " & Str(BMPheight), 3) & "," & VB.Right("  " & Str(BMPwidth), 3) & "," & LineEnd & VbTab
         Else
             '否则就输出四个字节的高度和四个字节的宽度
-            filename = filename & VbTab & "  0," & VB.Right("  " & Str(BMPheight Mod 256), 3) & "," & VB.Right("  " & Str(BMPheight \ 256), 3) & "," _
-            & VB.Right("  " & Str(BMPwidth Mod 256), 3) & "," & VB.Right("  " & Str(BMPwidth \ 256), 3) & "," & Minus2 & VbTab
+            ArrayText = ArrayText & VbTab & "  0," & VB.Right("  " & Str(BMPheight Mod 256), 3) & "," & VB.Right("  " & Str(BMPheight \ 256), 3) & "," _
+            & VB.Right("  " & Str(BMPwidth Mod 256), 3) & "," & VB.Right("  " & Str(BMPwidth \ 256), 3) & "," & LineEnd & VbTab
         End If
 
         ' Every element but the last gets a trailing comma. A line break is added after every 32
         ' values, and the last element closes the list without a comma.
         For Number = 0 To memLength - 2
-            filename = filename + VB.Right("  " + Str$(mem(Number)), 3) & ","
+            ArrayText = ArrayText + VB.Right("  " + Str$(mem(Number)), 3) & ","
             If ((Number + 1) Mod 32) = 0 Then
-                filename = filename & Minus2 & VbTab
+                ArrayText = ArrayText & LineEnd & VbTab
             End If
         Next
-        filename = filename + VB.Right("  " + Str$(mem(memLength - 1)), 3) & Minus2
-        filename = filename + "}"
+        ArrayText = ArrayText + VB.Right("  " + Str$(mem(memLength - 1)), 3) & LineEnd
+        ArrayText = ArrayText + "}"
         If Check_VBString.Checked = False Then
-            filename = filename + ";"
+            ArrayText = ArrayText + ";"
         End If
-        Clipboard.SetText(filename)
-        TextBox1.Text = "--- 以下数据已经复制到剪贴板 ---" + vbCrLf + vbCrLf + filename
+        Clipboard.SetText(ArrayText)
+        TextBox1.Text = "--- 以下数据已经复制到剪贴板 ---" + vbCrLf + vbCrLf + ArrayText
     End Sub
 
     ''' <summary>
