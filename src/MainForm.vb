@@ -39,9 +39,7 @@ Partial Class MainForm
     Private me_load As Boolean = False
 
     Public Sub LCD_CLEAR()
-        Dim i As Color
-        i = Color.Black
-        g.Clear(i)
+        g.Clear(Color.Black)
     End Sub
 
     Public Sub display()
@@ -444,8 +442,6 @@ Continue2:
             mem(deep) = 0
         Next deep
         Dim loweDep As Short
-        Dim loadDep As Short
-        loadDep = (BMPheight + 7) \ 8
         For deep = 0 To BMPheight - 1 Step 8
             For mid = 0 To BMPwidth - 1  '对同一列数组
                 load = (deep \ 8) * BMPwidth + mid
@@ -491,8 +487,6 @@ Continue2:
 
         Dim mid As Short
         Dim loweDep As Short
-        Dim loadDep As Short
-        loadDep = (BMPheight + 7) \ 8
         For deep = 0 To BMPheight - 1 Step 8
             For mid = 0 To BMPwidth - 1  '对同一列数组
                 load = (deep \ 8) * BMPwidth + mid
@@ -940,7 +934,6 @@ Continue2:
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
-        Dim HorV As Boolean = True
         Dim i As Integer
         Dim XX As UInt16
         Dim YY As UInt16
@@ -1025,7 +1018,6 @@ Continue2:
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
-        Dim HorV As Boolean = False
         Dim i As Integer
         Dim XX As UInt16
         Dim YY As UInt16
@@ -1108,7 +1100,6 @@ Continue2:
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
-        Dim HorV As Boolean = False
         Dim i As Integer
         Dim XX As UInt16
         Dim YY As UInt16
