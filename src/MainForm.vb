@@ -92,8 +92,8 @@ Partial Class MainForm
     Private Sub FindXY()
         Dim x As Short
         Dim y As Short
-        For x = 319 To 0 Step -1
-            For y = 0 To 239
+        For x = WW - 1 To 0 Step -1
+            For y = 0 To HH - 1
                 If arry(y, x) <> 0 Then GoTo Continue1
             Next
         Next
@@ -101,7 +101,7 @@ Partial Class MainForm
 ' BMPheight both become 0.
 Continue1:
         BMPwidth = x + 1
-        For y = 239 To 0 Step -1
+        For y = HH - 1 To 0 Step -1
             For x = 0 To BMPwidth - 1
                 If arry(y, x) <> 0 Then GoTo Continue2
             Next
@@ -351,7 +351,7 @@ Continue2:
         Dim load As Short
         Dim surplus As Short
         Dim deep As Long
-        For deep = 0 To 76799
+        For deep = 0 To WW * HH - 1
             mem(deep) = 0
         Next deep
         Dim mid As Long
@@ -394,7 +394,7 @@ Continue2:
         Dim load As Short
         Dim surplus As Short
         Dim deep As Long
-        For deep = 0 To 76799
+        For deep = 0 To WW * HH - 1
             mem(deep) = 0
         Next deep
         Dim mid As Long
@@ -438,7 +438,7 @@ Continue2:
         Dim load As Short
         Dim surplus As Short
         Dim deep, mid As Long
-        For deep = 0 To 76799
+        For deep = 0 To WW * HH - 1
             mem(deep) = 0
         Next deep
         Dim loweDep As Short
@@ -481,7 +481,7 @@ Continue2:
         Dim load As Short
         Dim surplus As Short
         Dim deep As Long
-        For deep = 0 To 76799
+        For deep = 0 To WW * HH - 1
             mem(deep) = 0
         Next deep
 
@@ -722,7 +722,7 @@ Continue2:
     End Function
 
     Private Function ShowChar_2412(ByVal col As UInt16, ByVal s As String, ByRef FontArry As UInt16()()) As UInt16
-        Dim CharBitMap(48, 48) As UInt16
+        Dim CharBitMap(FontSize_Max, FontSize_Max) As UInt16
         Dim offset As Short
         Dim ch1 As UInt16
         Dim i As UInt16
@@ -808,7 +808,7 @@ Continue2:
         ShowChar_2412 = col + i
     End Function
     Private Function ShowChar_1608(ByVal col As UInt16, ByVal s As String, ByRef FontArry As UInt16()()) As UInt16
-        Dim CharBitMap(48, 48) As UInt16
+        Dim CharBitMap(FontSize_Max, FontSize_Max) As UInt16
         Dim offset As Short
         Dim ch1 As UInt16
         Dim i As UInt16
@@ -930,7 +930,7 @@ Continue2:
     End Sub
     Private Function ShowChar_ASC16(ByVal col As UInt16, ByVal t As String, ByVal ZK_FileStream As FileStream) As UInt16
         Dim FontBitMap(288) As UInt16
-        Dim CharBitMap(48, 48) As UInt16
+        Dim CharBitMap(FontSize_Max, FontSize_Max) As UInt16
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
@@ -1014,7 +1014,7 @@ Continue2:
     End Function
     Private Function ShowChar_ASC32(ByVal col As UInt16, ByVal t As String, ByVal ZK_FileStream As FileStream) As UInt16
         Dim FontBitMap(288) As UInt16
-        Dim CharBitMap(48, 48) As UInt16
+        Dim CharBitMap(FontSize_Max, FontSize_Max) As UInt16
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
@@ -1096,7 +1096,7 @@ Continue2:
     End Function
     Private Function ShowChar_ASC48(ByVal col As UInt16, ByVal t As String, ByVal ZK_FileStream As FileStream, ByVal FontSize As UInt16) As UInt16
         Dim FontBitMap(288) As UInt16
-        Dim CharBitMap(48, 48) As UInt16
+        Dim CharBitMap(FontSize_Max, FontSize_Max) As UInt16
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
@@ -1266,7 +1266,7 @@ Continue2:
     Private Function ShowChar_HZ(ByVal col As UInt16, ByVal QM As UInt32, ByVal WM As UInt32, _
                             ByVal ZK_FileStream As FileStream, ByVal FontSize As UInt16, ByVal Rotation As Boolean) As UInt16
         Dim FontBitMap(288) As UInt16
-        Dim CharBitMap(48, 48) As UInt16
+        Dim CharBitMap(FontSize_Max, FontSize_Max) As UInt16
         Dim zkposition As UInt64
         Dim w As UInt16
         Dim h As UInt16
@@ -1505,8 +1505,8 @@ Continue2:
         End Using
         Dim screenArea As Rectangle = New Rectangle(Point.Empty, bmp.Size)
         DataSource = Me.LabHzkName.Text & "生成"
-        For x = 0 To 319
-            For y = 0 To 239
+        For x = 0 To WW - 1
+            For y = 0 To HH - 1
                 ' Any part of the window that lies off the screen counts as clear.
                 orgColor = Color.White
                 If screenArea.Contains(x1 + x, y1 + y) Then orgColor = bmp.GetPixel(x1 + x, y1 + y)
