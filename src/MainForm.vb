@@ -1179,7 +1179,7 @@ Continue2:
 
         Dim col As UInt16
         Dim i As UInt16
-        Dim Text As Integer
+        Dim k As Integer
         Dim ZK_FileStream As FileStream = Nothing
 
         Try
@@ -1188,7 +1188,7 @@ Continue2:
             For i = 1 To Len(t)
                 ' Only codes 0 to 127 are drawn. Anything else is skipped without taking up a
                 ' column.
-                Text = Asc(Mid(t, i, 1)) : If Text < 0 Or Text > 127 Then Continue For
+                k = Asc(Mid(t, i, 1)) : If k < 0 Or k > 127 Then Continue For
                 col = ShowChar_ASC16(col, Mid(t, i, 1), ZK_FileStream)
             Next
             BMPwidth = col
@@ -1211,14 +1211,14 @@ Continue2:
 
         Dim col As UInt16
         Dim i As UInt16
-        Dim Text As Integer
+        Dim k As Integer
         Dim ZK_FileStream As FileStream = Nothing
 
         Try
             ZK_FileStream = New FileStream(Filename, FileMode.Open)
             col = 0
             For i = 1 To Len(t)
-                Text = Asc(Mid(t, i, 1)) : If Text < 0 Or Text > 127 Then Continue For
+                k = Asc(Mid(t, i, 1)) : If k < 0 Or k > 127 Then Continue For
                 col = ShowChar_ASC32(col, Mid(t, i, 1), ZK_FileStream)
             Next
             BMPwidth = col
@@ -1239,14 +1239,14 @@ Continue2:
 
         Dim col As UInt16
         Dim i As UInt16
-        Dim Text As Integer
+        Dim k As Integer
         Dim ZK_FileStream As FileStream = Nothing
 
         Try
             ZK_FileStream = New FileStream(Filename, FileMode.Open)
             col = 0
             For i = 1 To Len(t)
-                Text = Asc(Mid(t, i, 1)) : If Text < 0 Or Text > 127 Then Continue For
+                k = Asc(Mid(t, i, 1)) : If k < 0 Or k > 127 Then Continue For
                 col = ShowChar_ASC48(col, Mid(t, i, 1), ZK_FileStream, FontSize)
             Next
             BMPwidth = col
@@ -1384,7 +1384,7 @@ Continue2:
         Dim col As UInt16
         Dim i As UInt16
         Dim s As String
-        Dim Text As Integer
+        Dim k As Integer
         Dim QM As UInt32
         Dim WM As UInt32
         Dim ZK_FileStream As FileStream = Nothing
@@ -1395,11 +1395,11 @@ Continue2:
             For i = 1 To Len(t)
                 ' Character codes 1 to 126 are skipped, so only characters outside that range
                 ' reach the glyph lookup.
-                Text = Asc(Mid(t, i, 1)) : If Text > 0 And Text < 127 Then Continue For
+                k = Asc(Mid(t, i, 1)) : If k > 0 And k < 127 Then Continue For
                 ' Hex of a negative Integer has eight digits, so padding and keeping the right
                 ' four always leaves exactly the two code bytes. The first pair goes to QM and the
                 ' second to WM, whether Asc returned a positive or a negative value.
-                s = VB.Right("0000" + Hex(Text), 4)
+                s = VB.Right("0000" + Hex(k), 4)
                 QM = Val("&h" + Mid(s, 1, 2)) : WM = Val("&h" + Mid(s, 3, 2))
                 col = ShowChar_HZ(col, QM, WM, ZK_FileStream, FontSize, Rotation)
             Next
