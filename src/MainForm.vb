@@ -894,7 +894,7 @@ Continue2:
 
         col = 0
         For i = 1 To Len(t)
-            k = Asc(Mid(TextBox2.Text, i, 1))
+            k = Asc(Mid(t, i, 1))
             If k < 0 Or k > 127 Then
                 Continue For
             End If
